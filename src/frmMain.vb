@@ -29,7 +29,7 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuAddFavourite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAddFavourite.Click
-        Dim fav As Favourite = New Favourite(wb.DocumentTitle, wb.Url.ToString)
+        Dim fav As Favourite = New Favourite(wb.Document.Title, wb.Url.ToString)
         theFavourites.DoAddFavourite(fav)
         If theFavourites.DoSaveFavourites() = False Then
             MessageBox.Show("The favourites could not be saved.", "NETflow")
@@ -37,9 +37,10 @@ Public Class frmMain
         AddFavouriteItem(fav)
     End Sub
 
+    'The title is read from wb.Document: Mono's wb.DocumentTitle stays empty until that is read
     Private Sub wb_DocumentCompleted(ByVal sender As System.Object, ByVal e As WebBrowserDocumentCompletedEventArgs) Handles wb.DocumentCompleted
         txtAddress.Text = wb.Url.ToString
-        Me.Text = wb.DocumentTitle
+        Me.Text = wb.Document.Title
     End Sub
 
     Private Sub btnBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBack.Click
