@@ -19,6 +19,12 @@ Public Class frmLinkGrabber
                 lstLinks.Items.Add(frmMain.wb.Document.Links(grabLink).OuterHtml)
                 lblLinkCount.Text = "Link Count: " & lstLinks.Items.Count.ToString
             Next
+        ElseIf rbText.Checked = True Then
+            For grabLink As Integer = 0 To NumLinks - 1
+                ' Each entry is the link's text.
+                lstLinks.Items.Add(frmMain.wb.Document.Links(grabLink).InnerText)
+                lblLinkCount.Text = "Link Count: " & lstLinks.Items.Count.ToString
+            Next
         End If
 
     End Sub
