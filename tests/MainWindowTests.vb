@@ -10,6 +10,16 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub AnAddressThatCannotBeOpenedShowsAPageSayingWhy()
+        Dim missing As String = Path.Combine(Path.GetTempPath(), "missing.html")
+        MyProject.Forms.frmMain.Show()
+        MyProject.Forms.frmMain.txtAddress.Text = missing
+        MyProject.Forms.frmMain.btnGo.PerformClick()
+        Assert.Equal("Cannot open " & New Uri(missing).AbsoluteUri, MyProject.Forms.frmMain.Text)
+        Assert.Contains("missing.html", MyProject.Forms.frmMain.wb.Document.Body.InnerText)
+    End Sub
+
+    <Fact>
     Public Sub BackAndForwardReturnToEachPage()
         Open("first.html", First)
         Dim main As frmMain = Open("second.html", Second)

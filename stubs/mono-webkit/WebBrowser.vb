@@ -156,8 +156,8 @@ Public Class Engine
     ''' Opens a new page: what was ahead of the current page in the history is dropped.
     ''' </summary>
     Public Sub Go(ByVal url As String) Implements INavigation.Go
-        If File.Exists(url) Then
-            url = New Uri(Path.GetFullPath(url)).AbsoluteUri
+        If Path.IsPathRooted(url) Then
+            url = New Uri(url).AbsoluteUri
         ElseIf Not url.Contains(":") Then
             url = "http://" & url
         End If
@@ -179,7 +179,7 @@ Public Class Engine
         Dim html As New HtmlDocument()
         Try
             html.LoadHtml(Fetch(url))
-        Catch ex As Exception
+        Catch ex As System.Exception
             html.LoadHtml("<html><head><title>Cannot open " & HtmlDocument.HtmlEncode(url) & "</title></head><body>" &
                           HtmlDocument.HtmlEncode(ex.Message) & "</body></html>")
         End Try
