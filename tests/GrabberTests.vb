@@ -1,9 +1,13 @@
 Public Class GrabberTests
 
+    Private Shared Function OpenLinkGrabber() As frmLinkGrabber
+        Open("first.html", First).mnuLinkGrabber.PerformClick()
+        Return MyProject.Forms.frmLinkGrabber
+    End Function
+
     <Fact>
     Public Sub LinkGrabberListsEachAnchorAndAppendsWhenNotClearing()
-        Open("first.html", First).mnuLinkGrabber.PerformClick()
-        Dim grabber As frmLinkGrabber = MyProject.Forms.frmLinkGrabber
+        Dim grabber As frmLinkGrabber = OpenLinkGrabber()
         grabber.rbAddress.Checked = True
         grabber.btnGrabLinks.PerformClick()
         Assert.Equal({"<a href=""http://localhost/one"">Link one</a>", "<a href=""second.html"">Link two</a>"}, grabber.lstLinks.Items.Cast(Of String)())
@@ -16,8 +20,7 @@ Public Class GrabberTests
 
     <Fact>
     Public Sub LinkGrabberListsTheLinkTextsInTextMode()
-        Open("first.html", First).mnuLinkGrabber.PerformClick()
-        Dim grabber As frmLinkGrabber = MyProject.Forms.frmLinkGrabber
+        Dim grabber As frmLinkGrabber = OpenLinkGrabber()
         grabber.rbText.Checked = True
         grabber.btnGrabLinks.PerformClick()
         Assert.Equal({"Link one", "Link two"}, grabber.lstLinks.Items.Cast(Of String)())
@@ -26,8 +29,7 @@ Public Class GrabberTests
 
     <Fact>
     Public Sub LinkGrabberCopiesOnlyTheSelection()
-        Open("first.html", First).mnuLinkGrabber.PerformClick()
-        Dim grabber As frmLinkGrabber = MyProject.Forms.frmLinkGrabber
+        Dim grabber As frmLinkGrabber = OpenLinkGrabber()
         grabber.rbText.Checked = True
         grabber.btnGrabLinks.PerformClick()
         grabber.lstLinks.SetSelected(1, True)

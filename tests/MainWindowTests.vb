@@ -12,11 +12,9 @@ Public Class MainWindowTests
     <Fact>
     Public Sub AnAddressThatCannotBeOpenedShowsAPageSayingWhy()
         Dim missing As String = Path.Combine(Path.GetTempPath(), "missing.html")
-        MyProject.Forms.frmMain.Show()
-        MyProject.Forms.frmMain.txtAddress.Text = missing
-        MyProject.Forms.frmMain.btnGo.PerformClick()
-        Assert.Equal("Cannot open " & New Uri(missing).AbsoluteUri, MyProject.Forms.frmMain.Text)
-        Assert.Contains("missing.html", MyProject.Forms.frmMain.wb.Document.Body.InnerText)
+        Dim main As frmMain = Go(missing)
+        Assert.Equal("Cannot open " & New Uri(missing).AbsoluteUri, main.Text)
+        Assert.Contains("missing.html", main.wb.Document.Body.InnerText)
     End Sub
 
     <Fact>

@@ -13,8 +13,12 @@ Friend Module Pages
     Friend Function Open(ByVal name As String, ByVal html As String) As frmMain
         Dim page As String = Path.Combine(Path.GetTempPath(), name)
         File.WriteAllText(page, html)
+        Return Go(page)
+    End Function
+
+    Friend Function Go(ByVal address As String) As frmMain
         MyProject.Forms.frmMain.Show()
-        MyProject.Forms.frmMain.txtAddress.Text = page
+        MyProject.Forms.frmMain.txtAddress.Text = address
         MyProject.Forms.frmMain.btnGo.PerformClick()
         Return MyProject.Forms.frmMain
     End Function
