@@ -30,6 +30,16 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub BackAndForwardWithNoPageThereLeaveTheOpenPageToTheGrabbers()
+        MyProject.Forms.frmMain = Nothing
+        Dim main As frmMain = Open("first.html", First)
+        main.btnBack.PerformClick()
+        Assert.Equal("First page", main.wb.Document.Title)
+        main.btnForward.PerformClick()
+        Assert.Equal(2, main.wb.Document.Links.Count)
+    End Sub
+
+    <Fact>
     Public Sub SavedFavouritesFillTheMenuAtStartAndOpenTheirPage()
         Dim saved As New Favourite()
         saved.DoAddFavourite(New Favourite("Saved page", Path.Combine(Path.GetTempPath(), "second.html")))

@@ -168,7 +168,11 @@ Public Class Engine
     End Sub
 
     Private Function Move(ByVal offset As Integer) As Boolean
-        If current + offset < 0 OrElse current + offset >= history.Count Then Return False
+        If current + offset < 0 OrElse current + offset >= history.Count Then
+            ' Mono's WebBrowser drops its document before Back and Forward: hand back the page that stays.
+            If current >= 0 Then RaiseEvent LoadFinished(Me, New LoadFinishedEventArgs(history(current)))
+            Return False
+        End If
         current += offset
         Show(history(current))
         Return True
