@@ -85,10 +85,9 @@ Public Class Favourite
             Try
                 'Open the favourites file
                 Dim xs As XmlSerializer = New XmlSerializer(GetType(Favourite), objectTypes)
-                Dim sr As StreamReader = New StreamReader(Application.StartupPath & "\theFavouritesSaved.xml")
-                Dim favourites As Favourite = CType(xs.Deserialize(sr), Favourite)
-                sr.Close()
-                Return favourites
+                Using sr As StreamReader = New StreamReader(Application.StartupPath & "\theFavouritesSaved.xml")
+                    Return CType(xs.Deserialize(sr), Favourite)
+                End Using
             Catch ex As Exception
                 Return Nothing
             End Try

@@ -53,11 +53,12 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub AnUnreadableFavouritesFileLeavesTheMenuEmpty()
+    Public Sub AnUnreadableFavouritesFileLeavesTheMenuEmptyAndIsSavedOver()
         File.WriteAllText(savedFile, "not xml")
         MyProject.Forms.frmMain = Nothing
         MyProject.Forms.frmMain.Show()
         Assert.Equal(1, MyProject.Forms.frmMain.mnuFavourites.DropDownItems.Count)
+        Assert.True(New Favourite().DoSaveFavourites())
     End Sub
 
     <Fact>
