@@ -30,7 +30,8 @@ Public Class frmLinkGrabber
     End Sub
 
     ''' <summary>
-    ''' Each copied entry ends with a line break, and the result replaces the clipboard's text.
+    ''' Each copied entry ends with a line break, and the result replaces the clipboard's text;
+    ''' with nothing to copy, the clipboard is left as it is.
     ''' </summary>
     Private Sub btnCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopy.Click
         Dim copyLinks As StringBuilder = New StringBuilder()
@@ -42,7 +43,7 @@ Public Class frmLinkGrabber
             For copyLink = 0 To NumLink - 1
                 copyLinks.AppendLine((lstLinks.SelectedItems.Item(copyLink).ToString))
             Next
-            Clipboard.SetText(copyLinks.ToString)
+            If copyLinks.Length > 0 Then Clipboard.SetText(copyLinks.ToString)
             copyLink = 0 'reset the counter
             NumLink = 0 'reset the counter display
             copyLinks = Nothing 'empty the stringbuilder object
@@ -53,7 +54,7 @@ Public Class frmLinkGrabber
             For copyLink = 0 To NumLink
                 copyLinks.AppendLine((lstLinks.Items.Item(copyLink).ToString))
             Next
-            Clipboard.SetText(copyLinks.ToString)
+            If copyLinks.Length > 0 Then Clipboard.SetText(copyLinks.ToString)
             copyLink = 0
             NumLink = 0
             copyLinks = Nothing

@@ -55,8 +55,8 @@ Public Class frmSourceGrabber
         If chkSelectionOnly.Checked Then
             Me.txtSource.Copy()
         Else
-            ' SetText throws if the box is empty.
-            Clipboard.SetText(Me.txtSource.Text, TextDataFormat.Text)
+            ' SetText throws on empty text, so an empty box leaves the clipboard as it is.
+            If Me.txtSource.TextLength > 0 Then Clipboard.SetText(Me.txtSource.Text, TextDataFormat.Text)
         End If
     End Sub
 

@@ -28,12 +28,18 @@ Public Class GrabberTests
     End Sub
 
     <Fact>
-    Public Sub LinkGrabberCopiesOnlyTheSelection()
+    Public Sub LinkGrabberCopiesOnlyTheSelectionAndNothingWhenThereIsNone()
         Dim grabber As frmLinkGrabber = OpenLinkGrabber()
+        grabber.lstLinks.Items.Clear()
+        Clipboard.SetText("kept")
+        grabber.chkSelectionOnly.Checked = False
+        grabber.btnCopy.PerformClick()
         grabber.rbText.Checked = True
         grabber.btnGrabLinks.PerformClick()
-        grabber.lstLinks.SetSelected(1, True)
         grabber.chkSelectionOnly.Checked = True
+        grabber.btnCopy.PerformClick()
+        Assert.Equal("kept", Clipboard.GetText())
+        grabber.lstLinks.SetSelected(1, True)
         grabber.btnCopy.PerformClick()
         Assert.Equal("Link two" & Environment.NewLine, Clipboard.GetText())
     End Sub
@@ -55,6 +61,8 @@ Public Class GrabberTests
         main.mnuSourceGrabber.PerformClick()
         Dim grabber As frmSourceGrabber = MyProject.Forms.frmSourceGrabber
         grabber.txtSource.Clear()
+        grabber.chkSelectionOnly.Checked = False
+        grabber.btnCopy.PerformClick()
         grabber.rbCode.Checked = True
         grabber.btnGrabSource.PerformClick()
         grabber.btnGrabSource.PerformClick()
@@ -65,7 +73,6 @@ Public Class GrabberTests
         grabber.rbText.Checked = True
         grabber.btnGrabSource.PerformClick()
         Assert.StartsWith("First pageHello world", grabber.txtSource.Text)
-        grabber.chkSelectionOnly.Checked = False
         grabber.btnCopy.PerformClick()
         Assert.Equal(grabber.txtSource.Text, Clipboard.GetText())
     End Sub
