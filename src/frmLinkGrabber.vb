@@ -11,6 +11,7 @@ Public Class frmLinkGrabber
         ' covers the whole list, not only this page.
         If chkClear.Checked = True Then
             lstLinks.Items.Clear()
+            lblLinkCount.Text = "Link Count: 0"
         End If
 
         If rbAddress.Checked = True Then
