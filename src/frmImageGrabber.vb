@@ -4,21 +4,21 @@ Public Class frmImageGrabber
     ''' </summary>
     Private Sub btnGrabImages_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGrabImages.Click
         'variables
-        Dim toDimage As Integer = 0
-        Dim toDCount As Integer = 0
-        toDCount = frmMain.wb.Document.Images.Count
+        Dim imageIndex As Integer = 0
+        Dim imageCount As Integer = 0
+        imageCount = frmMain.wb.Document.Images.Count
 
         lstImages.Items.Clear()
 
         ' The label shows the page's image count, set before the list is filled.
-        lblImageCount.Text = "Image Link Count: " & toDCount.ToString
+        lblImageCount.Text = "Image Link Count: " & imageCount.ToString
 
-        For toDimage = 0 To toDCount - 1
-            lstImages.Items.Add(frmMain.wb.Document.Images.Item(toDimage).OuterHtml)
+        For imageIndex = 0 To imageCount - 1
+            lstImages.Items.Add(frmMain.wb.Document.Images.Item(imageIndex).OuterHtml)
         Next
 
-        toDimage = 0
-        toDCount = 0
+        imageIndex = 0
+        imageCount = 0
     End Sub
 
     Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
