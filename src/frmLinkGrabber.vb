@@ -40,9 +40,9 @@ Public Class frmLinkGrabber
         Dim NumLink As Integer
 
         If chkSelectionOnly.Checked = True Then
-            NumLink = (lstLinks.SelectedItems.Count)
+            NumLink = lstLinks.SelectedItems.Count
             For copyLink = 0 To NumLink - 1
-                copyLinks.AppendLine((lstLinks.SelectedItems.Item(copyLink).ToString))
+                copyLinks.AppendLine(lstLinks.SelectedItems.Item(copyLink).ToString)
             Next
             If copyLinks.Length > 0 Then Clipboard.SetText(copyLinks.ToString)
             copyLink = 0 'reset the counter
@@ -51,9 +51,9 @@ Public Class frmLinkGrabber
         Else
             ' This is the last index, so the loop is inclusive; an empty list gives -1 and the
             ' loop body never runs.
-            NumLink = (lstLinks.Items.Count - 1)
+            NumLink = lstLinks.Items.Count - 1
             For copyLink = 0 To NumLink
-                copyLinks.AppendLine((lstLinks.Items.Item(copyLink).ToString))
+                copyLinks.AppendLine(lstLinks.Items.Item(copyLink).ToString)
             Next
             If copyLinks.Length > 0 Then Clipboard.SetText(copyLinks.ToString)
             copyLink = 0
